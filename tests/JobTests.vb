@@ -42,7 +42,7 @@ Public Class JobTests
         Next
         menu.btnQuit.PerformClick()
         Assert.True(menu.IsDisposed)
-        ' The application framework ends the program once its main form has closed.
+        ' The application framework ends the program once its main form has closed; here the tools are closed by hand.
         For Each f In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
