@@ -30,7 +30,7 @@ Public Class JobTests
         NewFolder()
         Dim app As New My.MyApplication
         CallPrivate(app, "OnCreateMainForm")
-        Dim menu As frmMenu = app.GetType.GetProperty("MainForm", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(app)
+        Dim menu As frmMenu = app.GetType.GetProperty("MainForm", Hidden).GetValue(app)
         menu.Show()
         For Each pair In {Tuple.Create(menu.btnTextChanger, GetType(frmAxeEditTE)), Tuple.Create(menu.btnIRFinder, GetType(frmIRFinder))}
             pair.Item1.PerformClick()
@@ -164,7 +164,7 @@ Public Class JobTests
             f.Show()
             Assert.True(f.btnSetDir.Enabled)
             Assert.StartsWith("Refresh if you have added IRs since:", f.StatusStrip1.Items(0).Text)
-            Dim IRs As Collection(Of clsIR) = f.GetType.GetField("IRs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+            Dim IRs As Collection(Of clsIR) = GetPrivate(f, "IRs")
             Dim md5 = Function(b As Byte()) BitConverter.ToString(Security.Cryptography.MD5.Create.ComputeHash(b)).Replace("-", "")
             Assert.Equal({Path.Combine(library, "two.syx") & " " & md5(other), Path.Combine(library, "deep", "one.syx") & " " & md5(ir)},
                          IRs.Select(Function(i) i.Filename & " " & i.Checksum))

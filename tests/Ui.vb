@@ -3,6 +3,8 @@
 ''' every modal window that opens: message boxes are read and closed, other dialogs go to answer.
 ''' </summary>
 Friend Module Ui
+    Friend Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
     Function Run(ByVal act As Action, Optional ByVal answer As Action(Of Form) = Nothing, Optional ByVal done As Func(Of Boolean) = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim seen As New HashSet(Of Form)
@@ -10,7 +12,7 @@ Friend Module Ui
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If Not f.Modal OrElse Not f.Visible OrElse Not seen.Add(f) Then Continue For
-                                   Dim msg = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   Dim msg = f.GetType.GetField("msgbox_text", Hidden)
                                    If msg IsNot Nothing Then
                                        texts.Add(f.Text & ": " & msg.GetValue(f))
                                        f.Close()
@@ -47,11 +49,15 @@ Friend Module Ui
 
     ''' <summary>Calls a private method of the program, as its button would after the dialog.</summary>
     Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return target.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
+        Return target.GetType.GetMethod(name, Hidden).Invoke(target, args)
+    End Function
+
+    Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType.GetField(name, Hidden).GetValue(target)
     End Function
 
     Sub SetPrivate(ByVal target As Object, ByVal name As String, ByVal value As Object)
-        target.GetType.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(target, value)
+        target.GetType.GetField(name, Hidden).SetValue(target, value)
     End Sub
 
     ''' <summary>A fresh folder that becomes the current one, where the program keeps its files.</summary>
