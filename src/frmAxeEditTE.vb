@@ -87,13 +87,17 @@ Public Class frmAxeEditTE
     End Sub
 
     Private Sub btnWriteProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteProfile.Click
+        If IsNothing(ProfileLine) Then
+            MsgBox("Open a Profile first!")
+            Exit Sub
+        End If
         WriteProfile()
         MsgBox("Done!")
     End Sub
 
    
     ''' <summary>
-    ''' Rows are appended to whatever Names already holds. Each name is stored as both origVal and
+    ''' The rows of an earlier profile are cleared first. Each name is stored as both origVal and
     ''' newVal, so unedited names write back unchanged.
     ''' </summary>
     Private Sub ReadProfile(ByVal f As String)
@@ -106,6 +110,7 @@ Public Class frmAxeEditTE
             MsgBox(ex.Message)
             Exit Sub
         End Try
+        Names.Clear()
 
         'Every time I get AxeEdit to output a profile, it gives a horrible long line. This breaks that line up into shorter lines,
         'breaking at the end of each effect.
@@ -328,8 +333,10 @@ Public Class frmAxeEditTE
             If Line.Contains("Amp") And Line.Contains("paramID=""0""") Then
                 Dim result() As Data.DataRow = Names.Select("DevType='Amp'")
                 For Each row In result
-                    ' Appending the closing quote ties each match to the end of a quoted value.
-                    Line = Line.Replace(row(1) & Chr(34), row(2) & Chr(34))
+                    ' Matching from =" to the closing quote ties each match to a whole quoted value. The
+                    ' Chr(1) put before the new name keeps a later row from renaming it again; it is
+                    ' removed when the line is stored.
+                    Line = Line.Replace("=" & Chr(34) & row(1) & Chr(34), "=" & Chr(34) & Chr(1) & row(2) & Chr(34))
                 Next
                 modified = True
             End If
@@ -337,7 +344,7 @@ Public Class frmAxeEditTE
             If Line.Contains("Amp") And Line.Contains("paramID=""31""") Then
                 Dim result2() As Data.DataRow = Names.Select("DevType='Global'")
                 For Each row In result2
-                    Line = Line.Replace(row(1) & Chr(34), row(2) & Chr(34))
+                    Line = Line.Replace("=" & Chr(34) & row(1) & Chr(34), "=" & Chr(34) & Chr(1) & row(2) & Chr(34))
                 Next
                 modified = True
             End If
@@ -345,7 +352,7 @@ Public Class frmAxeEditTE
             If Line.Contains("Amp") And Line.Contains("paramID=""34""") Then
                 Dim result2() As Data.DataRow = Names.Select("DevType='ToneStack'")
                 For Each row In result2
-                    Line = Line.Replace(row(1) & Chr(34), row(2) & Chr(34))
+                    Line = Line.Replace("=" & Chr(34) & row(1) & Chr(34), "=" & Chr(34) & Chr(1) & row(2) & Chr(34))
                 Next
                 modified = True
             End If
@@ -355,7 +362,7 @@ Public Class frmAxeEditTE
             If Line.Contains("Cab") And (Line.Contains("paramID=""0""") Or Line.Contains("paramID=""2""")) Then
                 Dim result2() As Data.DataRow = Names.Select("DevType='Cab'")
                 For Each row In result2
-                    Line = Line.Replace(row(1) & Chr(34), row(2) & Chr(34))
+                    Line = Line.Replace("=" & Chr(34) & row(1) & Chr(34), "=" & Chr(34) & Chr(1) & row(2) & Chr(34))
                 Next
                 modified = True
             End If
@@ -363,7 +370,7 @@ Public Class frmAxeEditTE
             If Line.Contains("Cab") And (Line.Contains("paramID=""1""") Or Line.Contains("paramID=""3""")) Then
                 Dim result2() As Data.DataRow = Names.Select("DevType='Mic'")
                 For Each row In result2
-                    Line = Line.Replace(row(1) & Chr(34), row(2) & Chr(34))
+                    Line = Line.Replace("=" & Chr(34) & row(1) & Chr(34), "=" & Chr(34) & Chr(1) & row(2) & Chr(34))
                 Next
                 modified = True
             End If
@@ -371,7 +378,7 @@ Public Class frmAxeEditTE
             If Line.Contains("Drive") And Line.Contains("paramID=""0""") Then
                 Dim result2() As Data.DataRow = Names.Select("DevType='Drive'")
                 For Each row In result2
-                    Line = Line.Replace(row(1) & Chr(34), row(2) & Chr(34))
+                    Line = Line.Replace("=" & Chr(34) & row(1) & Chr(34), "=" & Chr(34) & Chr(1) & row(2) & Chr(34))
                 Next
                 modified = True
             End If
@@ -389,7 +396,7 @@ Public Class frmAxeEditTE
 
             ' ProfileLine is updated in place, so a later write starts from the already renamed
             ' text.
-            ProfileLine(n1name) = Line
+            ProfileLine(n1name) = Line.Replace(Chr(1), "")
             n1name += 1
         Next
 
@@ -401,6 +408,11 @@ Public Class frmAxeEditTE
         ' This overwrites the profile. The only copy of the earlier text is the .BackUp made when
         ' the file was opened.
         My.Computer.FileSystem.WriteAllText(ProfileFile, Profiletext, False)
+
+        ' The profile now holds the new names, so a later write matches them.
+        For Each R As Data.DataRow In Names.Rows
+            R(1) = R(2)
+        Next
 
     End Sub
 

@@ -59,28 +59,41 @@ Public Class JobTests
             Assert.Equal("4x12 Basketweave=4x12 Basketweave|1x12 Open=1x12 Open", Rows(f.dgCab))
             Assert.Equal("SM57=SM57|U87=U87", Rows(f.dgMic))
             Assert.Equal("Tube Screamer=Tube Screamer", Rows(f.dgDrive))
+            ' A second profile replaces the rows of the first.
+            File.WriteAllText("b.profile", Sample.Replace("Plexi 100W", "Bassman"))
+            Run(AddressOf f.btnOpenProfile.PerformClick, ChooseFile(Path.Combine(dir, "b.profile")))
+            Assert.Equal("Bassman=Bassman|Recto Orange=Recto Orange", Rows(f.dgAmp))
         End Using
     End Sub
 
     <Fact>
     Sub Write_profile_saves_the_names_renames_and_capitalises_the_other_lines()
         Dim dir = NewFolder()
+        Using f As New frmAxeEditTE
+            f.Show()
+            Assert.EndsWith("Open a Profile first!", Run(AddressOf f.btnWriteProfile.PerformClick).Single)
+        End Using
+        Assert.False(File.Exists("AxeEditMod.csv"))
         Using f = OpenSample(dir)
-            ' An edit still open in the Amp grid, and one already made in the Cab grid.
+            ' The amp names swapped, one by an edit still open in the Amp grid, and a cab renamed.
             f.dgAmp.CurrentCell = f.dgAmp.Rows(0).Cells(2)
             f.dgAmp.BeginEdit(True)
-            f.dgAmp.EditingControl.Text = "My Plexi"
+            f.dgAmp.EditingControl.Text = "Recto Orange"
+            f.Names.Select("DevType='Amp'")(1)("newVal") = "Plexi 100W"
             f.Names.Select("DevType='Cab'")(1)("newVal") = "Open Back"
             f.chkCapitalise.Checked = True
             Assert.EndsWith("Done!", Run(AddressOf f.btnWriteProfile.PerformClick).Single)
+            Assert.Equal("Amp,Plexi 100W,Recto Orange" & vbCrLf & "Amp,Recto Orange,Plexi 100W" & vbCrLf & "Global,Global A,Global A" & vbCrLf &
+                         "ToneStack,Default,Default" & vbCrLf & "ToneStack,Blackface,Blackface" & vbCrLf & "Cab,4x12 Basketweave,4x12 Basketweave" & vbCrLf &
+                         "Cab,1x12 Open,Open Back" & vbCrLf & "Mic,SM57,SM57" & vbCrLf & "Mic,U87,U87" & vbCrLf & "Drive,Tube Screamer,Tube Screamer" & vbCrLf,
+                         File.ReadAllText(Path.Combine(dir, "AxeEditMod.csv")))
+            ' The cab renamed again and written a second time.
+            f.Names.Select("DevType='Cab'")(1)("newVal") = "Open 2"
+            Run(AddressOf f.btnWriteProfile.PerformClick)
         End Using
-        Assert.Equal("Amp,Plexi 100W,My Plexi" & vbCrLf & "Amp,Recto Orange,Recto Orange" & vbCrLf & "Global,Global A,Global A" & vbCrLf &
-                     "ToneStack,Default,Default" & vbCrLf & "ToneStack,Blackface,Blackface" & vbCrLf & "Cab,4x12 Basketweave,4x12 Basketweave" & vbCrLf &
-                     "Cab,1x12 Open,Open Back" & vbCrLf & "Mic,SM57,SM57" & vbCrLf & "Mic,U87,U87" & vbCrLf & "Drive,Tube Screamer,Tube Screamer" & vbCrLf,
-                     File.ReadAllText(Path.Combine(dir, "AxeEditMod.csv")))
         Dim written = File.ReadAllText(Path.Combine(dir, "a.profile"))
-        Assert.Contains("paramID=""0"" item0=""My Plexi"" item1=""Recto Orange""/>", written)
-        Assert.Contains("item0=""4x12 Basketweave"" item1=""Open Back""/>", written)
+        Assert.Contains("paramID=""0"" item0=""Recto Orange"" item1=""Plexi 100W""/>", written)
+        Assert.Contains("item0=""4x12 Basketweave"" item1=""Open 2""/>", written)
         Assert.Contains("<param effectType=""Reverb"" paramID=""0"" item0=""Small Room"" item1=""Large FX Hall""/>", written)
     End Sub
 
@@ -206,16 +219,17 @@ Public Class JobTests
     Sub An_uncaught_error_shows_the_Ooops_box_with_method_and_line_then_ends()
         NewFolder()
         Dim err As Exception = Nothing
+        File.WriteAllText("bad.profile", "<param effectType=""Amp"" paramID=""0""/>")
         Try
-            ' Write Profile before any profile was opened.
-            CallPrivate(New frmAxeEditTE, "WriteProfile")
+            ' An amp line without items.
+            CallPrivate(New frmAxeEditTE, "ReadProfile", "bad.profile")
         Catch ex As Reflection.TargetInvocationException
             err = ex.InnerException
         End Try
         Dim e As New ApplicationServices.UnhandledExceptionEventArgs(False, err)
         Dim app As New My.MyApplication
         Dim texts = Run(Sub() CallPrivate(app, "MyApplication_UnhandledException", app, e))
-        Assert.StartsWith("Ooops!: " & err.Message & vbNewLine & "WriteProfile @ Line: ", texts.Single)
+        Assert.StartsWith("Ooops!: " & err.Message & vbNewLine & New StackTrace(err).GetFrame(0).GetMethod.Name & " @ Line: ", texts.Single)
         Assert.True(e.ExitApplication)
     End Sub
 End Class

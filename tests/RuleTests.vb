@@ -45,7 +45,7 @@ Public Class RuleTests
     Sub Writing_renames_every_type_into_the_opened_CSV_and_leaves_other_lines_alone_unticked()
         Dim dir = NewFolder()
         File.WriteAllText("AxeEditMod-mine.csv", "")
-        Dim sample = JobTests.Sample.Replace("</profile>", "<param effectType=""Cab"" paramID=""2"" item0=""1x12 Open""/></profile>")
+        Dim sample = JobTests.Sample.Replace("</profile>", "<param effectType=""Cab"" paramID=""2"" item0=""1x12 Open"" item1=""Big 1x12 Open""/></profile>")
         Using f = JobTests.OpenSample(dir, sample)
             SetPrivate(f, "SettingsFiles", Path.Combine(dir, "AxeEditMod-mine.csv"))
             For Each change In {"Global,Global A,G1", "ToneStack,Blackface,T2", "Cab,1x12 Open,C2", "Mic,U87,M2", "Drive,Tube Screamer,D1"}
@@ -58,7 +58,7 @@ Public Class RuleTests
         Assert.False(File.Exists("AxeEditMod.csv"))
         Dim written = File.ReadAllText("a.profile")
         For Each part In {"paramID=""31"" item0=""G1""/>", "item0=""Default"" item1=""T2""/>", "item0=""4x12 Basketweave"" item1=""C2""/>",
-                          "item0=""SM57"" item1=""M2""/>", "item0=""D1""/>", "paramID=""2"" item0=""C2""/>", "item0=""small room"" item1=""LARGE fx HALL""/>"}
+                          "item0=""SM57"" item1=""M2""/>", "item0=""D1""/>", "paramID=""2"" item0=""C2"" item1=""Big 1x12 Open""/>", "item0=""small room"" item1=""LARGE fx HALL""/>"}
             Assert.Contains(part, written)
         Next
     End Sub
