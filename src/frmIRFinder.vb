@@ -11,7 +11,7 @@ Public Class frmIRFinder
         If My.Settings.IRPath = "" Then
             Me.btnMatch.Enabled = False
         Else
-            Me.txtAxeCabDir.Text = My.Settings.IRPath
+            Me.txtAxeCabDir.Text = My.Settings.SystemDump
             Me.btnMatch.Enabled = True
         End If
         ' Matching loops over the catalogue, so it stays disabled while no catalogue exists,
@@ -38,8 +38,9 @@ Public Class frmIRFinder
         Try
             OpenFileDialog1.ShowDialog()
             Me.txtAxeCabDir.Text = OpenFileDialog1.FileName
-            ' Stores the dump's folder, not the file itself; extraction writes into and matching
+            ' Stores the dump for the next start, and its folder; extraction writes into and matching
             ' reads from this folder.
+            My.Settings.SystemDump = txtAxeCabDir.Text
             My.Settings.IRPath = My.Computer.FileSystem.GetFileInfo(txtAxeCabDir.Text).DirectoryName
             My.Settings.Save()
             Me.btnMatch.Enabled = True
@@ -118,7 +119,13 @@ Public Class frmIRFinder
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles gbwProcessFilesThread.RunWorkerCompleted
         Me.StatusStrip1.Items.Item(0).Text = "Finished... " & Now
         Console.WriteLine("Finished..." & Now)
-        Serialize()
+        ' A scan that failed keeps the saved catalogue.
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message)
+            DeSerialize()
+        Else
+            Serialize()
+        End If
         Me.txtAxeCabDir.Enabled = True
         Me.btnSetDir.Enabled = True
         Me.btnMatch.Enabled = True
@@ -245,15 +252,15 @@ Public Class frmIRFinder
         End If
 
         Try
-            Dim writer As StreamWriter
             Dim ser As XmlSerializer
-            writer = New StreamWriter("IR_FileLib.xml")
-            ser = New XmlSerializer(IRs.GetType())
+            Using writer As New StreamWriter("IR_FileLib.xml")
+                ser = New XmlSerializer(IRs.GetType())
 
-            ser.Serialize(writer, IRs)
-            writer.Close()
+                ser.Serialize(writer, IRs)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         MsgBox("AxeFX compatible IR Catalog Created!")
 
@@ -263,13 +270,16 @@ Public Class frmIRFinder
         If My.Computer.FileSystem.FileExists("IR_FileLib.xml") Then
             IRs = New Collection(Of clsIR)
 
-            Dim reader As StreamReader
             Dim ser As XmlSerializer
-            reader = New StreamReader("IR_FileLib.xml")
+            Using reader As New StreamReader("IR_FileLib.xml")
 
-            ser = New XmlSerializer(IRs.GetType())
-            IRs = CType(ser.Deserialize(reader), Collection(Of clsIR))
-            reader.Close()
+                ser = New XmlSerializer(IRs.GetType())
+                Try
+                    IRs = CType(ser.Deserialize(reader), Collection(Of clsIR))
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
+            End Using
             StatusStrip1.Items.Item(0).Text = "Refresh if you have added IRs since:" & My.Computer.FileSystem.GetFileInfo("IR_FileLib.xml").LastWriteTime
         End If
     End Sub

@@ -128,7 +128,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub Choosing_the_dump_stores_its_folder_which_comes_back_next_time()
+    Sub Choosing_the_dump_stores_its_folder_and_the_dump_comes_back_next_time()
         Dim dir = NewFolder()
         File.WriteAllText("IR_FileLib.xml", "<ArrayOfClsIR />")
         Dim dump = Path.Combine(dir, "system.syx")
@@ -144,7 +144,8 @@ Public Class JobTests
         Assert.Equal(dir, My.Settings.IRPath)
         Using f As New frmIRFinder
             f.Show()
-            Assert.Equal(dir, f.txtAxeCabDir.Text)
+            Assert.Equal(dump, f.txtAxeCabDir.Text)
+            Assert.Empty(Run(AddressOf f.btnMatch.PerformClick))
         End Using
     End Sub
 
@@ -181,6 +182,12 @@ Public Class JobTests
             Dim md5 = Function(b As Byte()) BitConverter.ToString(Security.Cryptography.MD5.Create.ComputeHash(b)).Replace("-", "")
             Assert.Equal({Path.Combine(library, "two.syx") & " " & md5(other), Path.Combine(library, "deep", "one.syx") & " " & md5(ir)},
                          IRs.Select(Function(i) i.Filename & " " & i.Checksum))
+            ' A scan that fails keeps the catalogue: Mono's path mapping can't read a name holding "\".
+            Process.Start("touch", """" & library & "/a\b.syx""").WaitForExit()
+            Dim saved = File.ReadAllText("IR_FileLib.xml")
+            texts = Run(AddressOf f.btnScan.PerformClick, Sub(d) DirectCast(d, frmSearchLoc).btnStartScan.PerformClick(), Function() f.btnMatch.Enabled)
+            Assert.DoesNotContain("Created", texts.Single)
+            Assert.Equal(saved, File.ReadAllText("IR_FileLib.xml"))
         End Using
     End Sub
 
@@ -201,7 +208,7 @@ Public Class JobTests
             f.Show()
             SetPrivate(f, "IRs", New Collection(Of clsIR))
             CallPrivate(f, "processDrive", Nothing, 0, library)
-            Run(Sub() CallPrivate(f, "BackgroundWorker1_RunWorkerCompleted", f, Nothing))
+            Run(Sub() CallPrivate(f, "BackgroundWorker1_RunWorkerCompleted", f, New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)))
             My.Settings.IRPath = unit
             f.txtAxeCabDir.Text = Path.Combine(unit, "system.syx")
             Assert.Empty(Run(AddressOf f.btnMatch.PerformClick))

@@ -62,6 +62,18 @@ Namespace My
                 Me("SearchData") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property SystemDump() As String
+            Get
+                Return CType(Me("SystemDump"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("SystemDump") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
