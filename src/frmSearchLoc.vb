@@ -68,7 +68,7 @@ Public Class frmSearchLoc
     Private Sub btnStartScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartScan.Click
         'Copy selections to a string -
         'if no selections are found then copy selections from Drives!
-        If Len(txtIRDirRoot.Text) <= 1 Then
+        If Len(txtIRDirRoot.Text) <= 1 Or Not My.Computer.FileSystem.DirectoryExists(txtIRDirRoot.Text) Then
 
             Dim s As String = ""
             For Each r As DataRow In dsDrives.Tables(0).Rows
@@ -89,7 +89,7 @@ Public Class frmSearchLoc
     End Sub
 
     Private Sub btnSetDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDir.Click
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             txtIRDirRoot.Text = FolderBrowserDialog1.SelectedPath
         Catch ex As Exception
@@ -104,6 +104,9 @@ Public Class frmSearchLoc
                 If My.Computer.FileSystem.DirectoryExists(txtIRDirRoot.Text) Then
                     DataGridView1.Enabled = False
                     lblSrch.Text = "Will Search Directory Only!"
+                Else
+                    lblSrch.Text = "Will Search Selected Drives Only!"
+                    DataGridView1.Enabled = True
                 End If
             Catch ex As Exception
 
