@@ -105,10 +105,9 @@ Public Class frmIRFinder
     End Sub
 
     Private Sub gbwProcessFilesThread_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles gbwProcessFilesThread.ProgressChanged
-        Dim o As Object = e.UserState
         ' Messages containing "Files" go to the title bar, and per-file paths go to the status
         ' strip. A path that itself contains "Files" also lands in the title.
-        If o.contains("Files") Then
+        If e.UserState.Contains("Files") Then
             Me.Text = e.UserState & "  " & Now
         Else
             Me.StatusStrip1.Items.Item(0).Text = e.UserState & "   " & Now
@@ -116,7 +115,7 @@ Public Class frmIRFinder
 
     End Sub
 
-    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles gbwProcessFilesThread.RunWorkerCompleted
+    Private Sub gbwProcessFilesThread_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles gbwProcessFilesThread.RunWorkerCompleted
         Me.StatusStrip1.Items.Item(0).Text = "Finished... " & Now
         Console.WriteLine("Finished..." & Now)
         ' A scan that failed keeps the saved catalogue.
@@ -150,8 +149,8 @@ Public Class frmIRFinder
             newIR.Filename = foundFile
             newIR.Checksum = Checksum
             newIR.FileSize = My.Computer.FileSystem.GetFileInfo(foundFile).Length
-            ' Only files of exactly this length are catalogued; the check at 361 uses the same
-            ' length, so both sides are compared alike.
+            ' Only files of exactly this length are catalogued; the check in btnMatch_Click uses
+            ' the same length, so both sides are compared alike.
             If newIR.FileSize = 8204 Then
                 IRs.Add(newIR)
             End If
@@ -187,7 +186,7 @@ Public Class frmIRFinder
             CreateSyx(sysdump, i)
         Next
         Dim AxeIRs As New Collection(Of clsIR)
-        Dim AxeIRFilesCollection As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(My.Settings.IRPath, FileIO.SearchOption.SearchTopLevelOnly, "*.syx")
+        Dim AxeIRFilesCollection As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(My.Settings.IRPath, FileIO.SearchOption.SearchTopLevelOnly, "*.syx")
         Dim found As Boolean = False
         ' Every top-level .syx file in the folder is checked, not only the freshly written USER
         ' files.
@@ -224,7 +223,7 @@ Public Class frmIRFinder
 
     Private Sub CreateSyx(ByVal source As Byte(), ByVal IRnum As Integer)
         Dim S As New clsSysEx
-        Dim temp As Byte() = New Byte((8192) - 1) {}
+        Dim temp As Byte() = New Byte(8191) {}
         Dim output As Byte()
         Try
             ' Each user IR is a 8192-byte block, the first one starting after the first 9 bytes of

@@ -208,7 +208,7 @@ Public Class JobTests
             f.Show()
             SetPrivate(f, "IRs", New Collection(Of clsIR))
             CallPrivate(f, "processDrive", Nothing, 0, library)
-            Run(Sub() CallPrivate(f, "BackgroundWorker1_RunWorkerCompleted", f, New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)))
+            Run(Sub() CallPrivate(f, "gbwProcessFilesThread_RunWorkerCompleted", f, New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)))
             My.Settings.IRPath = unit
             f.txtAxeCabDir.Text = Path.Combine(unit, "system.syx")
             Assert.Empty(Run(AddressOf f.btnMatch.PerformClick))
