@@ -102,8 +102,6 @@ Public Class frmAxeEditTE
     ''' </summary>
     Private Sub ReadProfile(ByVal f As String)
 
-        Dim fig As Integer
-
         Try
             Profile = My.Computer.FileSystem.ReadAllText(f)
         Catch ex As Exception
@@ -207,7 +205,6 @@ Public Class frmAxeEditTE
                     Names.Rows.Add(row)
                 Next
             End If
-            fig += 1
         Next
     End Sub
     ''' <summary>
@@ -228,21 +225,21 @@ Public Class frmAxeEditTE
         End Try
 
         ttextarray = ttext.Split(vbLf)
-        Dim fig As Integer = 0
+        Dim position As Integer = 0
         Dim devOld As String = ""
         For Each line As String In ttextarray
             Dim linearray As String() = line.Split(",")
             ' The position counter restarts whenever the type column changes between consecutive
             ' lines.
             If linearray(0) <> devOld Then
-                fig = 0
+                position = 0
             End If
             devOld = linearray(0)
 
             Try
                 ' A line past the last row of its type, an empty line or an unknown type throws
                 ' here. The exception is swallowed and the line is skipped.
-                Dim newdr As DataRow = Names.Select("DevType='" & linearray(0) & "'")(fig)
+                Dim newdr As DataRow = Names.Select("DevType='" & linearray(0) & "'")(position)
                 If Not IsNothing(newdr) Then
 
                     Try
@@ -258,7 +255,7 @@ Public Class frmAxeEditTE
             Catch ex As Exception
             End Try
 
-            fig += 1
+            position += 1
 
         Next
     End Sub
@@ -311,7 +308,7 @@ Public Class frmAxeEditTE
         ' CSV is built.
         dgAmp.EndEdit()
 
-        Dim n1name As Integer
+        Dim lineIndex As Integer
         Dim NewDataString As String
         For Each R As Data.DataRow In Names.Rows
             NewDataString += R(0) & "," & R(1) & "," & R(2) & vbNewLine
@@ -388,7 +385,7 @@ Public Class frmAxeEditTE
             If chkCapitalise.Checked Then
                 If Not modified Then
                     Try
-                        Line = Line.Replace(Line, Capitalize(Line))
+                        Line = Capitalize(Line)
                     Catch ex As Exception
                     End Try
                 End If
@@ -396,8 +393,8 @@ Public Class frmAxeEditTE
 
             ' ProfileLine is updated in place, so a later write starts from the already renamed
             ' text.
-            ProfileLine(n1name) = Line.Replace(Chr(1), "")
-            n1name += 1
+            ProfileLine(lineIndex) = Line.Replace(Chr(1), "")
+            lineIndex += 1
         Next
 
         Dim Profiletext As String = ""
