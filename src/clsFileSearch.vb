@@ -25,7 +25,6 @@ Public Class clsFileSearch
                 Catch ex As Exception
                     ' Ignore
                 End Try
-            Else
             End If
         Loop
         ' Return the list
